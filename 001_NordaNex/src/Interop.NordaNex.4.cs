@@ -63,6 +63,10 @@ namespace NordaNex
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(9)]
         public virtual extern void ChangeDeviceSettings([System.Runtime.InteropServices.InAttribute()] int width, [System.Runtime.InteropServices.InAttribute()] int height, [System.Runtime.InteropServices.InAttribute()] short depth);
+        
+        public virtual extern event NordaNex._IViewerEvents_OnNewPageEventHandler OnNewPage;
+        
+        public virtual extern event NordaNex._IViewerEvents_OnZoomChangeEventHandler OnZoomChange;
     }
     
     /// <summary>
