@@ -164,7 +164,7 @@ Public Class MainForm
         SplitPathArray(0) = SplitFilePathNoCase 'full path
 
         Dim SplitFilePos As Integer
-        SplitFilePos = InStrRev(SplitFilePathNoCase, "\")
+        SplitFilePos = InStrRev(SplitFilePathNoCase, IO.Path.DirectorySeparatorChar)
         SplitPathArray(1) = Mid(SplitFilePathNoCase, 1, SplitFilePos) 'path dir
         SplitPathArray(2) = Mid(SplitFilePathNoCase, SplitFilePos + 1, Len(SplitFilePathNoCase)) 'filename
 
