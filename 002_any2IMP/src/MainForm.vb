@@ -158,21 +158,21 @@ Public Class MainForm
     Private Function SplitPath(ByVal OpenedFile As String) As Array
 
         Dim SplitFilePathNoCase As String
-        ' The whole path is lowercased, so every part below is lowercase and ConvertButton_Click
-        ' matches "DOC" as "doc"; file copies also use the lowercased names.
+        ' Only the full path (element 0) and the extension (element 4) are lowercased, so
+        ' ConvertButton_Click matches "DOC" as "doc"; the folder and file names keep their case.
         SplitFilePathNoCase = LCase(OpenedFile)
         SplitPathArray(0) = SplitFilePathNoCase 'full path
 
         Dim SplitFilePos As Integer
         SplitFilePos = InStrRev(SplitFilePathNoCase, IO.Path.DirectorySeparatorChar)
-        SplitPathArray(1) = Mid(SplitFilePathNoCase, 1, SplitFilePos) 'path dir
-        SplitPathArray(2) = Mid(SplitFilePathNoCase, SplitFilePos + 1, Len(SplitFilePathNoCase)) 'filename
+        SplitPathArray(1) = Mid(OpenedFile, 1, SplitFilePos) 'path dir
+        SplitPathArray(2) = Mid(OpenedFile, SplitFilePos + 1, Len(OpenedFile)) 'filename
 
         SplitFilePos = InStrRev(SplitPathArray(2), ".")
         ' InStrRev finds the last dot, so "c:\books\my.novel.doc" gives dir "c:\books\", name
         ' "my.novel.doc", no-ext "my.novel" and ext "doc".
         SplitPathArray(3) = Mid(SplitPathArray(2), 1, SplitFilePos - 1) 'no ext filename
-        SplitPathArray(4) = Mid(SplitPathArray(2), SplitFilePos + 1, Len(SplitPathArray(2))) 'ext
+        SplitPathArray(4) = LCase(Mid(SplitPathArray(2), SplitFilePos + 1, Len(SplitPathArray(2)))) 'ext
 
         SplitPath = SplitPathArray
 

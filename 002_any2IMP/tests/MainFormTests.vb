@@ -1,13 +1,14 @@
 ''' <summary>
 ''' The program's jobs through MainForm's own handlers, with the engine served by the stand-in. Each
-''' test has a fresh folder, since a target that exists already makes the form show a message box.
+''' test has a fresh folder, since a target that exists already makes the form show a message box,
+''' and its name has capitals, which the form must keep.
 ''' </summary>
 <Collection("MainForm")>
 Public Class MainFormTests
     Implements IDisposable
 
     Private Shared ReadOnly Settings As Global.any2IMP.My.MySettings = Global.any2IMP.My.MySettings.Default
-    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "any2imp-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "Any2IMP-" & Guid.NewGuid().ToString("N"))
     Private Form As Global.any2IMP.MainForm
 
     Shared Sub New()
@@ -70,7 +71,10 @@ Public Class MainFormTests
         Assert.Equal("Conversion completed", Form.MessagesLabel.Text)
         Assert.Equal("Poetry", Settings.LastCategory)
         Assert.True(Form.ProgressBar1.Value > 0)
-        Dim package As XElement = XDocument.Load(Path.Combine(Folder, name & "_" & Str(target) & ".opf")).Root
+        ' MONO_IOMAP=all opens a file whose folder differs only in case, but File.Exists doesn't.
+        Dim project As String = Path.Combine(Folder, name & "_" & Str(target) & ".opf")
+        Assert.True(File.Exists(project))
+        Dim package As XElement = XDocument.Load(project).Root
         Dim Value = Function(localName As String) package.Descendants().First(Function(e) e.Name.LocalName = localName).Value
         Assert.Equal("A Title", Value("Title"))
         Assert.Equal("Ada Writer", Value("Creator"))
@@ -124,8 +128,8 @@ Public Class MainFormTests
 
         OpenAndConvert("Letter.RTF")
 
-        AssertConverted("letter", 0)
-        Assert.True(File.Exists(Path.Combine(Folder, "letter.htm")))
+        AssertConverted("Letter", 0)
+        Assert.True(File.Exists(Path.Combine(Folder, "Letter.htm")))
         Assert.True(Directory.Exists(Path.Combine(Folder, "images")))
     End Sub
 
@@ -139,7 +143,7 @@ Public Class MainFormTests
 
         AssertConverted("talk", 3)
         Assert.True(File.Exists(Path.Combine(Folder, "talk.htm")))
-        Assert.Equal({"slide1.jpg", "slide2.jpg", "slide3.jpg"}, Directory.GetFiles(Folder, "slide*.jpg").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+        Assert.Equal({"Slide1.jpg", "Slide2.jpg", "Slide3.jpg"}, Directory.GetFiles(Folder, "*.jpg").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
     End Sub
 
     <Fact>
