@@ -77,7 +77,7 @@ Partial Class MainForm
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.Filter = " .doc, .rtf|*.doc,*rtf|htm, html|*.htm*|.pps, .ppt|*.pps, *.ppt|.opf|*.opf|All f" & _
+        Me.OpenFileDialog1.Filter = " .doc, .rtf|*.doc;*.rtf|htm, html|*.htm*|.pps, .ppt|*.pps;*.ppt|.opf|*.opf|All f" & _
             "iles|*.*"
         '
         'AuthorTextBox

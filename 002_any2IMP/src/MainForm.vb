@@ -112,16 +112,15 @@ Public Class MainForm
         'Copy non-captured files
         If SourceFileExt <> "htm" And SourceFileExt <> "html" And SourceFileExt <> "opf" Then
             Try
-                ' Without an overwrite flag this throws if the target exists; the message is shown
-                ' and the handler goes on.
-                My.Computer.FileSystem.CopyFile(SourceFile, SourceDirName & CapturedFileFullName)
+                ' Overwrites what an earlier conversion copied.
+                My.Computer.FileSystem.CopyFile(SourceFile, SourceDirName & CapturedFileFullName, True)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
         End If
         If SourceFileExt = ("doc") Or SourceFileExt = ("rtf") Then
             Try
-                My.Computer.FileSystem.CopyDirectory(CapturedDirName & "images", SourceDirName & "images")
+                My.Computer.FileSystem.CopyDirectory(CapturedDirName & "images", SourceDirName & "images", True)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -133,7 +132,7 @@ Public Class MainForm
                     ' This overwrites SplitPathArray, which is why the captured parts were copied
                     ' into locals first.
                     SplitPath(foundFile)
-                    My.Computer.FileSystem.CopyFile(foundFile, SourceDirName & SplitPathArray(2))
+                    My.Computer.FileSystem.CopyFile(foundFile, SourceDirName & SplitPathArray(2), True)
                 Next foundFile
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
@@ -146,12 +145,11 @@ Public Class MainForm
             ' 2.opf".
             Dim BuildTargetStr As String = Str(BuildTarget)
             pInfo.Save(SourceDirName & SourceFileNameNoExt & "_" & BuildTargetStr & ".opf")
+            MessagesLabel.Text = "Project file saved"
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
 
-        ' Shown even when Save failed.
-        MessagesLabel.Text = "Project file saved"
         Me.Update()
     End Sub
 
@@ -170,7 +168,8 @@ Public Class MainForm
 
         SplitFilePos = InStrRev(SplitPathArray(2), ".")
         ' InStrRev finds the last dot, so "c:\books\my.novel.doc" gives dir "c:\books\", name
-        ' "my.novel.doc", no-ext "my.novel" and ext "doc".
+        ' "my.novel.doc", no-ext "my.novel" and ext "doc"; a name with no dot has ext "".
+        If SplitFilePos = 0 Then SplitFilePos = Len(SplitPathArray(2)) + 1
         SplitPathArray(3) = Mid(SplitPathArray(2), 1, SplitFilePos - 1) 'no ext filename
         SplitPathArray(4) = LCase(Mid(SplitPathArray(2), SplitFilePos + 1, Len(SplitPathArray(2)))) 'ext
 

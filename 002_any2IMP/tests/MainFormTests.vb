@@ -1,7 +1,6 @@
 ''' <summary>
 ''' The program's jobs through MainForm's own handlers, with the engine served by the stand-in. Each
-''' test has a fresh folder, since a target that exists already makes the form show a message box,
-''' and its name has capitals, which the form must keep.
+''' test has a fresh folder, and its name has capitals, which the form must keep.
 ''' </summary>
 <Collection("MainForm")>
 Public Class MainFormTests
@@ -175,15 +174,17 @@ Public Class MainFormTests
         Assert.Equal(3, Directory.GetFiles(Folder).Length)
     End Sub
 
-    <Fact>
-    Public Sub ConvertOtherExtensionRunsNoBuild()
-        File.WriteAllText(Path.Combine(Folder, "notes.md"), "# Notes")
+    <Theory>
+    <InlineData("notes.md")>
+    <InlineData("NOTES")>
+    Public Sub ConvertOtherExtensionRunsNoBuild(fileName As String)
+        File.WriteAllText(Path.Combine(Folder, fileName), "# Notes")
         Start()
 
-        OpenAndConvert("notes.md")
+        OpenAndConvert(fileName)
 
         Assert.Equal("Conversion completed", Form.MessagesLabel.Text)
-        Assert.Equal({Path.Combine(Folder, "notes.md")}, Directory.GetFiles(Folder))
+        Assert.Equal({Path.Combine(Folder, fileName)}, Directory.GetFiles(Folder))
     End Sub
 End Class
 
