@@ -3,7 +3,7 @@ namespace NordaNex {
     using System.Runtime.InteropServices;
     
     
-    [TypeLibTypeAttribute(((short)(4160)))]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FDual | TypeLibTypeFlags.FDispatchable)]
     [GuidAttribute("2B5B5070-3A0C-11D3-A6F6-00104B2947FB")]
     [ComImportAttribute()]
     public interface IProject {
@@ -397,13 +397,13 @@ namespace NordaNex {
                         short pVal);
         
         /// <summary>
-        /// 64 is TypeLibFuncFlags.FHidden, so type-library browsers do not list this method. The
+        /// TypeLibFuncFlags.FHidden means type-library browsers do not list this method. The
         /// result comes back as a VARIANT in an out object. Its runtime type is whatever the COM
         /// object fills in, so callers must check it before casting.
         /// </summary>
         [DispId(30)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFuncAttribute(((short)(64)))]
+        [TypeLibFuncAttribute(TypeLibFuncFlags.FHidden)]
         void GetBookParams(
                         [MarshalAs(UnmanagedType.Struct)] out object pParams);
         

@@ -8,14 +8,14 @@ namespace NordaNex;
 /// new, and every member below forwards to it. C# requires each member of a ComImport class to be
 /// extern, so managed logic cannot be added here and must go in a separate wrapper.
 /// ClassInterfaceType.None means no class interface is generated, so callers reach the object only
-/// through the listed interfaces. TypeLibType 2 marks the coclass as creatable. None of the members
-/// use PreserveSig, so a failing HRESULT from the component surfaces as an exception rather than a
-/// return value.
+/// through the listed interfaces. TypeLibType FCanCreate marks the coclass as creatable. None of the
+/// members use PreserveSig, so a failing HRESULT from the component surfaces as an exception rather
+/// than a return value.
 /// </summary>
 [ComImport]
 [Guid("36602490-3A0C-11D3-A6F6-00104B2947FB")]
 [ClassInterface(ClassInterfaceType.None)]
-[TypeLibType((short)2)]
+[TypeLibType(TypeLibTypeFlags.FCanCreate)]
 public class ProjectClass : IProject3, Project, IProject2, IProject
 {
     /// <summary>
@@ -106,12 +106,12 @@ public class ProjectClass : IProject3, Project, IProject2, IProject
     public virtual extern void Save([In] [MarshalAs(UnmanagedType.BStr)] string ProjFile);
 
     /// <summary>
-    /// TypeLibFunc 64 marks the method as hidden in the type library, but it remains callable.
+    /// TypeLibFunc FHidden marks the method as hidden in the type library, but it remains callable.
     /// MarshalAs Struct on an object out parameter means a VARIANT is returned. The runtime type of
     /// pParams is whatever the component stores in it, so check that type before casting.
     /// </summary>
     [MethodImpl(MethodImplOptions.InternalCall)]
-    [TypeLibFunc((short)64)]
+    [TypeLibFunc(TypeLibFuncFlags.FHidden)]
     [DispId(30)]
     public virtual extern void GetBookParams([MarshalAs(UnmanagedType.Struct)] out object pParams);
 
@@ -648,7 +648,7 @@ public class ProjectClass : IProject3, Project, IProject2, IProject
     extern void IProject2.Save([In] [MarshalAs(UnmanagedType.BStr)] string ProjFile);
 
     [MethodImpl(MethodImplOptions.InternalCall)]
-    [TypeLibFunc((short)64)]
+    [TypeLibFunc(TypeLibFuncFlags.FHidden)]
     extern void IProject2.GetBookParams([MarshalAs(UnmanagedType.Struct)] out object pParams);
 
     [MethodImpl(MethodImplOptions.InternalCall)]
@@ -1221,7 +1221,7 @@ public class ProjectClass : IProject3, Project, IProject2, IProject
     extern void IProject.Save([In] [MarshalAs(UnmanagedType.BStr)] string ProjFile);
 
     [MethodImpl(MethodImplOptions.InternalCall)]
-    [TypeLibFunc((short)64)]
+    [TypeLibFunc(TypeLibFuncFlags.FHidden)]
     extern void IProject.GetBookParams([MarshalAs(UnmanagedType.Struct)] out object pParams);
 
     [MethodImpl(MethodImplOptions.InternalCall)]
