@@ -66,29 +66,9 @@ namespace NordaNex
 		
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint pConnectionPoint = null;
-			System.Guid tmp_guid = new System.Guid(new byte[] { 
-			0x12,
-			0x17,
-			0x0c,
-			0xaf,
-			0x8a,
-			0x4a,
-			0xd3,
-			0x11,
-			0xa6,
-			0xfc,
-			0x00,
-			0x10,
-			0x4b,
-			0x29,
-			0x47,
-			0xfb });
-			
-			// The connection point is looked up by the event interface's GUID built above. The
-			// byte order follows the System.Guid byte-array constructor.
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmp_guid, out pConnectionPoint);
-			m_ConnectionPoint = pConnectionPoint;
+			System.Guid eventsGuid = typeof(_IViewerEvents).GUID;
+			// The connection point is looked up by the event interface's GUID.
+			m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out m_ConnectionPoint);
 			// A new, empty list is created each time, so helpers from a connection point that has
 			// already been released are never reused.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -341,29 +321,10 @@ namespace NordaNex
 		
 		private void Init()
 		{
-			System.Runtime.InteropServices.ComTypes.IConnectionPoint pConnectionPoint = null;
-			System.Guid tmp_guid = new System.Guid(new byte[] { 
-			0x01,
-			0x03,
-			0xd5,
-			0x15,
-			0x2b,
-			0x3e,
-			0xd3,
-			0x11,
-			0xa6,
-			0xf9,
-			0x00,
-			0x10,
-			0x4b,
-			0x29,
-			0x47,
-			0xfb });
-			
+			System.Guid eventsGuid = typeof(_IBuilderEvents).GUID;
 			// The builder events use their own GUID and connection point, separate from the
 			// viewer's.
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmp_guid, out pConnectionPoint);
-			m_ConnectionPoint = pConnectionPoint;
+			m_ConnectionPointContainer.FindConnectionPoint(ref eventsGuid, out m_ConnectionPoint);
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 		
