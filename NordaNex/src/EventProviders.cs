@@ -1,5 +1,4 @@
 #pragma warning disable 108
-
 namespace NordaNex
 {
 	/// <summary>
@@ -22,11 +21,11 @@ namespace NordaNex
 		/// The component calls this on its own thread. When no page handler is attached to this
 		/// sink, the event is ignored.
 		/// </summary>
-		public void OnNewPage(System.Int32 pageNum)
+		public void OnNewPage(System.Int32 pageno)
 		{
 			if (m_OnNewPageDelegate != null)
 			{
-				m_OnNewPageDelegate(pageNum);
+				m_OnNewPageDelegate(pageno);
 			}
 		}
 		
@@ -250,54 +249,54 @@ namespace NordaNex
 		/// Each sink forwards only the single event whose delegate it was given. The other five
 		/// fields stay null, so those calls do nothing.
 		/// </summary>
-		public void OnBuildStart(IProject Project)
+		public void OnBuildStart(IProject pInfo)
 		{
 			if (m_OnBuildStartDelegate != null)
 			{
-				m_OnBuildStartDelegate(Project);
+				m_OnBuildStartDelegate(pInfo);
 			}
 		}
 		
 		/// <summary>
-		/// IsWarning arrives as a 16-bit integer and is passed on unchanged.
+		/// severity arrives as a 16-bit integer and is passed on unchanged.
 		/// </summary>
-		public void OnError(System.String Project, System.String File, System.Int32 Line, System.Int32 ErrorCode, System.Int16 IsWarning)
+		public void OnError(System.String file, System.String msg, System.Int32 line, System.Int32 col, System.Int16 severity)
 		{
 			if (m_OnErrorDelegate != null)
 			{
-				m_OnErrorDelegate(Project, File, Line, ErrorCode, IsWarning);
+				m_OnErrorDelegate(file, msg, line, col, severity);
 			}
 		}
 		
-		public void OnSourceStart(System.String Project, System.Int32 ProjectIndex, System.Int32 SourceFiles)
+		public void OnSourceStart(System.String file, System.Int32 nFile, System.Int32 nTotFiles)
 		{
 			if (m_OnSourceStartDelegate != null)
 			{
-				m_OnSourceStartDelegate(Project, ProjectIndex, SourceFiles);
+				m_OnSourceStartDelegate(file, nFile, nTotFiles);
 			}
 		}
 		
-		public void OnParserFeedback(System.Int32 PageCount, System.Int32 qPageCount)
+		public void OnParserFeedback(System.Int32 cur_byte, System.Int32 tot_bytes)
 		{
 			if (m_OnParserFeedbackDelegate != null)
 			{
-				m_OnParserFeedbackDelegate(PageCount, qPageCount);
+				m_OnParserFeedbackDelegate(cur_byte, tot_bytes);
 			}
 		}
 		
-		public void OnLayoutFeedback(System.String Env)
+		public void OnLayoutFeedback(System.String msg)
 		{
 			if (m_OnLayoutFeedbackDelegate != null)
 			{
-				m_OnLayoutFeedbackDelegate(Env);
+				m_OnLayoutFeedbackDelegate(msg);
 			}
 		}
 		
-		public void OnSourceDone(System.String Project, System.Int32 ProjectIndex, System.Int32 SourceFiles)
+		public void OnSourceDone(System.String file, System.Int32 nFile, System.Int32 nTotFiles)
 		{
 			if (m_OnSourceDoneDelegate != null)
 			{
-				m_OnSourceDoneDelegate(Project, ProjectIndex, SourceFiles);
+				m_OnSourceDoneDelegate(file, nFile, nTotFiles);
 			}
 		}
 		
