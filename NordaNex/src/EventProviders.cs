@@ -1,4 +1,3 @@
-#pragma warning disable 108
 namespace NordaNex
 {
 	/// <summary>
