@@ -100,9 +100,8 @@ Public Class MainForm
         pInfo.Zoom = 2
 
         'Split path
-        Dim os As Integer = pInfo.NumSourceFiles
         ' Uses the last source file the builder lists.
-        Dim SourceFile As String = pInfo.SourceFile(os - 1)
+        Dim SourceFile As String = pInfo.SourceFile(pInfo.NumSourceFiles - 1)
         SplitPath(SourceFile)
         Dim CapturedDirName As String = SplitPathArray(1)
         Dim CapturedFileFullName As String = SplitPathArray(2)
@@ -118,14 +117,14 @@ Public Class MainForm
                 MessageBox.Show(ex.Message)
             End Try
         End If
-        If SourceFileExt = ("doc") Or SourceFileExt = ("rtf") Then
+        If SourceFileExt = "doc" Or SourceFileExt = "rtf" Then
             Try
                 My.Computer.FileSystem.CopyDirectory(CapturedDirName & "images", SourceDirName & "images", True)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
         End If
-        If SourceFileExt = ("ppt") Or SourceFileExt = ("pps") Then
+        If SourceFileExt = "ppt" Or SourceFileExt = "pps" Then
             Try
                 ' Only top-level files named Slide*.jpg are copied.
                 For Each foundFile As String In My.Computer.FileSystem.GetFiles(CapturedDirName, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "Slide*.jpg")
@@ -143,8 +142,7 @@ Public Class MainForm
         Try
             ' Str puts a leading space before a non-negative number, so target 2 saves as "book_
             ' 2.opf".
-            Dim BuildTargetStr As String = Str(BuildTarget)
-            pInfo.Save(SourceDirName & SourceFileNameNoExt & "_" & BuildTargetStr & ".opf")
+            pInfo.Save(SourceDirName & SourceFileNameNoExt & "_" & Str(BuildTarget) & ".opf")
             MessagesLabel.Text = "Project file saved"
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -272,7 +270,7 @@ Public Class MainForm
         End If
 
         'Configure OpenFileDialog
-        OpenFileDialog1.Filter = ("MS Word .doc files|*.doc|MS Word .rtf files|*.rtf|MS PPT .ppt files|*.pp*|HTML .htm files|*.htm*|TEXT .txt files|*.txt|OPF .opf files|*.opf|All Files|*.*")
+        OpenFileDialog1.Filter = "MS Word .doc files|*.doc|MS Word .rtf files|*.rtf|MS PPT .ppt files|*.pp*|HTML .htm files|*.htm*|TEXT .txt files|*.txt|OPF .opf files|*.opf|All Files|*.*"
 
         'call OpenFileDalog
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
